@@ -67,6 +67,7 @@ Partial Class FrmOptions
         Me.gcOther = New DevExpress.XtraEditors.GroupControl()
         Me.ckClearResultsBetweenRuns = New DevExpress.XtraEditors.CheckEdit()
         Me.ckSSDeep = New DevExpress.XtraEditors.CheckEdit()
+        Me.llHash = New System.Windows.Forms.LinkLabel()
         CType(Me.gcAlgorithms, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.gcAlgorithms.SuspendLayout()
         CType(Me.ckSHA1base32.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -98,6 +99,7 @@ Partial Class FrmOptions
         '
         'gcAlgorithms
         '
+        Me.gcAlgorithms.Controls.Add(Me.llHash)
         Me.gcAlgorithms.Controls.Add(Me.ckSSDeep)
         Me.gcAlgorithms.Controls.Add(Me.ckSHA1base32)
         Me.gcAlgorithms.Controls.Add(Me.ckMD4)
@@ -414,6 +416,15 @@ Partial Class FrmOptions
         Me.ckSSDeep.StyleController = Me.StyleController1
         Me.ckSSDeep.TabIndex = 11
         '
+        'llHash
+        '
+        Me.llHash.AutoSize = True
+        Me.llHash.Location = New System.Drawing.Point(468, 107)
+        Me.llHash.Name = "llHash"
+        Me.llHash.TabIndex = 12
+        Me.llHash.TabStop = True
+        Me.llHash.Text = "Hash functions"
+        '
         'FrmOptions
         '
         Me.AcceptButton = Me.btnSave
@@ -496,4 +507,5 @@ Partial Class FrmOptions
     Friend WithEvents ckClearResultsBetweenRuns As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents StyleController1 As DevExpress.XtraEditors.StyleController
     Friend WithEvents ckSSDeep As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents llHash As System.Windows.Forms.LinkLabel
 End Class

@@ -99,6 +99,9 @@ Public Class FrmOptions
         ckAutoSave.Checked = _configSource.Configs("General").Get("AutoSaveResults", CStr(False))
         rgDelimiter.EditValue = _configSource.Configs("General").Get("FileDelimiter", "Tab")
         ckClearResultsBetweenRuns.Checked = _configSource.Configs("General").Get("ClearResultsBetweenRuns", CStr(True))
+        ' The slider's upper bound comes from the shared AbsoluteMAXThreads, so other code can
+        ' change the ceiling before this form loads.
+        tbMaxThreads.Properties.Maximum = AbsoluteMAXThreads
         tbMaxThreads.Value = _configSource.Configs("General").Get("MAXThreads", 10)
 
         ckMD5.Checked = _configSource.Configs("Algorithms").Get("MD5", CStr(True))
@@ -113,20 +116,17 @@ Public Class FrmOptions
         ckeMule.Checked = _configSource.Configs("Algorithms").Get("eMule", CStr(False))
         ckCRC.Checked = _configSource.Configs("Algorithms").Get("CRC32", CStr(False))
         ckSSDeep.Checked = _configSource.Configs("Algorithms").Get("SSDEEP", CStr(False))
-        ' The slider's upper bound comes from the shared AbsoluteMAXThreads, so other code can
-        ' change the ceiling before this form loads.
-        tbMaxThreads.Properties.Maximum = AbsoluteMAXThreads
     End Sub
 
     Private Sub InitConfig()
         ' When the file is missing, defaults are written and then loaded, so the first opening
         ' shows the default set.
         If File.Exists("Hasher.ini") Then
-            _configSource = New IniConfigSource("hasher.ini")
+            _configSource = New IniConfigSource("Hasher.ini")
         Else
             CreateDefaultINI
             If File.Exists("Hasher.ini") Then
-                _configSource = New IniConfigSource("hasher.ini")
+                _configSource = New IniConfigSource("Hasher.ini")
             End If
         End If
     End Sub
@@ -176,7 +176,7 @@ Public Class FrmOptions
         _configSource.Save
     End Sub
 
-    Private Sub llHash_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub llHash_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llHash.LinkClicked
         Try
             System.Diagnostics.Process.Start("http://en.wikipedia.org/wiki/Cryptographic_hash_function")
         Catch ex As Exception
