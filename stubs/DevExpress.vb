@@ -78,11 +78,7 @@ Namespace DevExpress.XtraEditors
     Public MustInherit Class EditorProperties(Of TEditor As Control)
         Implements ISupportInitialize
 
-        Protected ReadOnly Editor As TEditor
-
-        Protected Sub New(editor As TEditor)
-            Me.Editor = editor
-        End Sub
+        Friend Editor As TEditor
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -121,7 +117,7 @@ Namespace DevExpress.XtraEditors
     Public Class CheckEdit
         Inherits CheckBox
 
-        Public ReadOnly Property Properties As New CheckEditProperties(Me)
+        Public ReadOnly Property Properties As New CheckEditProperties With {.Editor = Me}
         Public Property StyleController As StyleController
 
         Public WriteOnly Property SuperTip As Utils.SuperToolTip
@@ -144,10 +140,6 @@ Namespace DevExpress.XtraEditors
     Public Class CheckEditProperties
         Inherits EditorProperties(Of CheckEdit)
 
-        Friend Sub New(editor As CheckEdit)
-            MyBase.New(editor)
-        End Sub
-
         ''' <summary>The text shown beside the box.</summary>
         Public Property Caption As String
             Get
@@ -162,7 +154,7 @@ Namespace DevExpress.XtraEditors
     Public Class TextEdit
         Inherits TextBox
 
-        Public ReadOnly Property Properties As New TextEditProperties(Me)
+        Public ReadOnly Property Properties As New TextEditProperties With {.Editor = Me}
         Public Property StyleController As StyleController
 
         Public WriteOnly Property SuperTip As Utils.SuperToolTip
@@ -182,10 +174,6 @@ Namespace DevExpress.XtraEditors
     Public Class TextEditProperties
         Inherits EditorProperties(Of TextEdit)
 
-        Friend Sub New(editor As TextEdit)
-            MyBase.New(editor)
-        End Sub
-
         Public Property [ReadOnly] As Boolean
             Get
                 Return Editor.ReadOnly
@@ -202,7 +190,7 @@ Namespace DevExpress.XtraEditors
 
         Private _editValue As Object
 
-        Public ReadOnly Property Properties As New RadioGroupProperties(Me)
+        Public ReadOnly Property Properties As New RadioGroupProperties With {.Editor = Me}
         Public Property StyleController As StyleController
 
         Public Property EditValue As Object
@@ -228,25 +216,20 @@ Namespace DevExpress.XtraEditors
     Public Class RadioGroupProperties
         Inherits EditorProperties(Of RadioGroup)
 
-        Friend Sub New(editor As RadioGroup)
-            MyBase.New(editor)
-            Items = New RadioGroupItemCollection(editor)
-        End Sub
-
         Public ReadOnly Property Appearance As New Utils.AppearanceObject
-        Public ReadOnly Property Items As RadioGroupItemCollection
+        Public ReadOnly Property Items As New RadioGroupItemCollection(Me)
     End Class
 
     Public Class RadioGroupItemCollection
-        Private ReadOnly _editor As RadioGroup
+        Private ReadOnly _properties As RadioGroupProperties
 
-        Friend Sub New(editor As RadioGroup)
-            _editor = editor
+        Friend Sub New(properties As RadioGroupProperties)
+            _properties = properties
         End Sub
 
         Public Sub AddRange(items As Controls.RadioGroupItem())
             For Each item In items
-                _editor.AddItem(item)
+                _properties.Editor.AddItem(item)
             Next
         End Sub
     End Class
@@ -254,7 +237,7 @@ Namespace DevExpress.XtraEditors
     Public Class TrackBarControl
         Inherits TrackBar
 
-        Public ReadOnly Property Properties As New TrackBarProperties(Me)
+        Public ReadOnly Property Properties As New TrackBarProperties With {.Editor = Me}
         Public Property StyleController As StyleController
 
         Public WriteOnly Property SuperTip As Utils.SuperToolTip
@@ -285,10 +268,6 @@ Namespace DevExpress.XtraEditors
 
     Public Class TrackBarProperties
         Inherits EditorProperties(Of TrackBarControl)
-
-        Friend Sub New(editor As TrackBarControl)
-            MyBase.New(editor)
-        End Sub
 
         Public ReadOnly Property LabelAppearance As New Utils.AppearanceObject
         Public Property ShowLabels As Boolean

@@ -2,7 +2,6 @@ Imports System.Diagnostics
 Imports System.IO
 Imports System.Reflection
 Imports System.Threading
-Imports Hasher
 Imports Nini.Config
 Imports Xunit
 

@@ -1,5 +1,4 @@
 using System;
-using System.IO;
 using Hasher.Hashing;
 
 // Prints the length and every digest of each file named on the command line.
@@ -13,7 +12,7 @@ foreach (var path in args)
     {
         r = FileHasher.HashFile(path, all);
     }
-    catch (Exception ex) when (ex is IOException or UnauthorizedAccessException)
+    catch (Exception ex)
     {
         Console.Error.WriteLine($"{path}: {ex.Message}");
         continue;
