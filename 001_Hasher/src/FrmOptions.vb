@@ -92,6 +92,8 @@ Public Class FrmOptions
     Private Sub FrmOptionsLoad(sender As Object, e As EventArgs) Handles MyBase.Load
 
         InitConfig()
+        ' Without a configuration the program is already closing, so nothing is loaded.
+        If _configSource Is Nothing Then Return
 
         txtDefaultSavePath.Text = _configSource.Configs("General").Get("DefaultSavePath", "")
         ' Flags are stored as text and the string default is converted to Boolean when assigned,

@@ -212,7 +212,8 @@ public static class FileHasher
                 else
                 {
                     // A trailing partial chunk adds one more hash. For example, 19456000 bytes
-                    // give exactly two chunk hashes, and the outer MD4 runs over 32 bytes.
+                    // give exactly two chunk hashes, and the outer MD4 runs over 32 bytes. A lone
+                    // chunk hash is the eMule hash itself.
                     if (emulePartFill > 0)
                     {
                         var partHash = Final(emulePart!);
@@ -221,7 +222,7 @@ public static class FileHasher
                     var level = emuleLevel!.ToArray();
                     var outer = new MD4Digest();
                     outer.BlockUpdate(level, 0, level.Length);
-                    result.EMule = Hex(Final(outer));
+                    result.EMule = Hex(level.Length == outer.GetDigestSize() ? level : Final(outer));
                 }
             }
 

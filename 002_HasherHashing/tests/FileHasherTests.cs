@@ -108,7 +108,7 @@ public class FileHasherTests
         var chunkMd4 = Md4(chunk);
 
         Assert.Equal(FileHasher.Hex(Md4(Abc)), FileHasher.HashBytes(Abc, HashKinds.EMule).EMule);
-        Assert.Equal(FileHasher.Hex(Md4(chunkMd4)), FileHasher.HashBytes(chunk, HashKinds.EMule).EMule);
+        Assert.Equal(FileHasher.Hex(chunkMd4), FileHasher.HashBytes(chunk, HashKinds.EMule).EMule);
         Assert.Equal(FileHasher.Hex(Md4(chunkMd4.Concat(Md4(new[] { data[^1] })).ToArray())),
             FileHasher.HashBytes(data, HashKinds.EMule).EMule);
     }
