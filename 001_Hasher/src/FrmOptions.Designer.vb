@@ -46,7 +46,7 @@ Partial Class FrmOptions
         Me.ckTiger = New DevExpress.XtraEditors.CheckEdit()
         Me.ckWhirlpool = New DevExpress.XtraEditors.CheckEdit()
         Me.ckSHA256 = New DevExpress.XtraEditors.CheckEdit()
-        Me.ckCHA512 = New DevExpress.XtraEditors.CheckEdit()
+        Me.ckSHA512 = New DevExpress.XtraEditors.CheckEdit()
         Me.ckRipeMD = New DevExpress.XtraEditors.CheckEdit()
         Me.ckeMule = New DevExpress.XtraEditors.CheckEdit()
         Me.ckCRC = New DevExpress.XtraEditors.CheckEdit()
@@ -77,7 +77,7 @@ Partial Class FrmOptions
         CType(Me.ckTiger.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ckWhirlpool.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ckSHA256.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ckCHA512.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ckSHA512.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ckRipeMD.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ckeMule.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ckCRC.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -107,7 +107,7 @@ Partial Class FrmOptions
         Me.gcAlgorithms.Controls.Add(Me.ckTiger)
         Me.gcAlgorithms.Controls.Add(Me.ckWhirlpool)
         Me.gcAlgorithms.Controls.Add(Me.ckSHA256)
-        Me.gcAlgorithms.Controls.Add(Me.ckCHA512)
+        Me.gcAlgorithms.Controls.Add(Me.ckSHA512)
         Me.gcAlgorithms.Controls.Add(Me.ckRipeMD)
         Me.gcAlgorithms.Controls.Add(Me.ckeMule)
         Me.gcAlgorithms.Controls.Add(Me.ckCRC)
@@ -179,14 +179,14 @@ Partial Class FrmOptions
         Me.ckSHA256.StyleController = Me.StyleController1
         Me.ckSHA256.TabIndex = 6
         '
-        'ckCHA512
+        'ckSHA512
         '
-        Me.ckCHA512.Location = New System.Drawing.Point(196, 104)
-        Me.ckCHA512.Name = "ckCHA512"
-        Me.ckCHA512.Properties.Caption = "SHA-512"
-        Me.ckCHA512.Size = New System.Drawing.Size(75, 19)
-        Me.ckCHA512.StyleController = Me.StyleController1
-        Me.ckCHA512.TabIndex = 7
+        Me.ckSHA512.Location = New System.Drawing.Point(196, 104)
+        Me.ckSHA512.Name = "ckSHA512"
+        Me.ckSHA512.Properties.Caption = "SHA-512"
+        Me.ckSHA512.Size = New System.Drawing.Size(75, 19)
+        Me.ckSHA512.StyleController = Me.StyleController1
+        Me.ckSHA512.TabIndex = 7
         '
         'ckRipeMD
         '
@@ -454,7 +454,7 @@ Partial Class FrmOptions
         CType(Me.ckTiger.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ckWhirlpool.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ckSHA256.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ckCHA512.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ckSHA512.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ckRipeMD.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ckeMule.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ckCRC.Properties, System.ComponentModel.ISupportInitialize).EndInit()
@@ -485,7 +485,7 @@ Partial Class FrmOptions
     Friend WithEvents ckTiger As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents ckWhirlpool As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents ckSHA256 As DevExpress.XtraEditors.CheckEdit
-    Friend WithEvents ckCHA512 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ckSHA512 As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents ckRipeMD As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents ckeMule As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents ckCRC As DevExpress.XtraEditors.CheckEdit

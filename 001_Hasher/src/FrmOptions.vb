@@ -17,8 +17,8 @@ Public Class FrmOptions
     Public Shared Sub CreateDefaultINI()
         Try
 
-            Dim idssource As New IniConfigSource
-            With idssource
+            Dim defaultSource As New IniConfigSource
+            With defaultSource
 
                 With .AddConfig("General")
                     .Set("DefaultSavePath", "")
@@ -113,7 +113,7 @@ Public Class FrmOptions
         ckTiger.Checked = _configSource.Configs("Algorithms").Get("Tiger", CStr(False))
         ckWhirlpool.Checked = _configSource.Configs("Algorithms").Get("Whirlpool", CStr(False))
         ckSHA256.Checked = _configSource.Configs("Algorithms").Get("SHA-256", CStr(False))
-        ckCHA512.Checked = _configSource.Configs("Algorithms").Get("SHA-512", CStr(False))
+        ckSHA512.Checked = _configSource.Configs("Algorithms").Get("SHA-512", CStr(False))
         ckRipeMD.Checked = _configSource.Configs("Algorithms").Get("RipeMD-256", CStr(False))
         ckeMule.Checked = _configSource.Configs("Algorithms").Get("eMule", CStr(False))
         ckCRC.Checked = _configSource.Configs("Algorithms").Get("CRC32", CStr(False))
@@ -169,7 +169,7 @@ Public Class FrmOptions
         _configSource.Configs("Algorithms").Set("Tiger", ckTiger.Checked)
         _configSource.Configs("Algorithms").Set("Whirlpool", ckWhirlpool.Checked)
         _configSource.Configs("Algorithms").Set("SHA-256", ckSHA256.Checked)
-        _configSource.Configs("Algorithms").Set("SHA-512", ckCHA512.Checked)
+        _configSource.Configs("Algorithms").Set("SHA-512", ckSHA512.Checked)
         _configSource.Configs("Algorithms").Set("RipeMD-256", ckRipeMD.Checked)
         _configSource.Configs("Algorithms").Set("eMule", ckeMule.Checked)
         _configSource.Configs("Algorithms").Set("CRC32", ckCRC.Checked)
